@@ -35,7 +35,7 @@ Public Class Main
     Private ctemp As String = " "
     Private count As Integer = 0
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim server As String
+        Dim server As String = ""
         Dim port As Integer
         Dim sMSG As String
         Me.MinimumSize = New System.Drawing.Size(150, 300) 'set forms minimum size
@@ -84,13 +84,14 @@ Public Class Main
         Dim helper As New HelperDelegate(AddressOf processer)
         While True
             ctemp = RecieveMsg(data.objptr, 50) 'trys to get message after 50 seconds with no 'signal" use loop so you dont deadlock
-            ' processer writes to form controls, so it must run on the UI thread. Invoke blocks
+            ' processer writes to form controls, so it must run on the UI thread. EndInvoke blocks
             ' the receiver until processer returns, so messages are handled one at a time, in the
-            ' order they arrive.
-            If MyBase.InvokeRequired Then
+            ' order they arrive. BeginInvoke posts to the UI thread even while Load is still running
+            ' (Mono raises Load before InvokeRequired turns True), so the login reply is not lost.
+            If MyBase.IsHandleCreated Then
                 Dim args(0) As Object
                 args(0) = ctemp
-                MyBase.Invoke(helper, args)
+                MyBase.EndInvoke(MyBase.BeginInvoke(helper, args))
             End If
         End While
     End Sub
@@ -155,7 +156,7 @@ Public Class Main
                         counter2 = counter
                     End If
                 Next
-                data.launchForm(prsr1, lvContacts.Items.Item(counter).Text, counter2, flag)
+                data.launchForm(prsr1, lvContacts.Items.Item(Array.IndexOf(fake_BList, CLng(senderUIC))).Text, counter2, flag)
 
 #End Region
             Case 200 'High Bar / Lay Over Mode

@@ -10,7 +10,7 @@ Public Class msg_wnd
     ''' Ansi marshals strings in the system code page, so characters outside it do not reach the
     ''' library intact.
     ''' </summary>
-    Private Declare Ansi Function SendMSG Lib "WSC.dll" (ByRef objptr As Int64, ByRef sMsg As String) As Integer
+    Private Declare Ansi Function SendMSG Lib "WSC.dll" (ByRef objptr As Int64, ByVal sMsg As String) As Integer
 
     Public Sub New(ByVal nick As String, ByVal UIC As Int64, ByVal me_nick As String, ByVal me_UIC As Int64, ByRef objptr As Int64)
 
