@@ -104,8 +104,9 @@ Public Class Main
         Dim c_mode As Integer = 0 'determins message type
         If sMSG Is Nothing Then Exit Sub
         ' Incoming messages are colon-separated with the mode first; "4:1000111" gives mode 4 and
-        ' sets the UIC to "1000111". A field that itself contains ':' is split further.
-        Dim prsr1() As String = sMSG.Split(CType(":", Char)) 'parse the incomming message
+        ' sets the UIC to "1000111". At most four fields are split off, so a 106 message's text
+        ' keeps the ':' it contains.
+        Dim prsr1() As String = sMSG.Split(New Char() {CType(":", Char)}, 4) 'parse the incomming message
         ' A message whose first field is not an integer is ignored.
         If Not Integer.TryParse(prsr1(0), c_mode) Then Exit Sub 'sets c_mode
         Select Case c_mode
@@ -231,8 +232,8 @@ Public Class Main
                 flag = True
             End If
         Next
-        ' An existing window is reused only while it is not disposed. Otherwise a new entry is
-        ' filled at msg_s_count and the count is advanced.
+        ' An existing window is reused only while it is not disposed; closing one only hides it.
+        ' A contact with no window gets a new entry at msg_s_count, and the count is advanced.
         If flag = observation Then
             If data.msg_s(counter2).msg_wnd.IsDisposed = False Then
                 data.msg_s(counter2).msg_wnd.Show()

@@ -17,7 +17,7 @@ Module data
     Public mmm As New Form1
 
     ''' <summary>
-    ''' tester True reuses the window at k, dropping the message if that window was closed;
+    ''' tester True reuses the window at k, dropping the message if that window was disposed;
     ''' otherwise a new window takes slot msg_s_count.
     ''' </summary>
     Public Sub launchForm(ByVal a() As String, ByVal nick As String, ByVal k As Integer, ByVal tester As Boolean)

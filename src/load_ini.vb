@@ -29,9 +29,10 @@ Module load_ini
             pos = readLine.IndexOf("#"c)
             If pos = -1 Then
                 readLine.ToLower()
-                ' "serverPort: 5000" splits into "serverPort:" and "5000"; with two spaces the
-                ' value is empty and ignored.
+                ' "serverPort: 5000" splits into "serverPort:" and "5000"; with two spaces, or with
+                ' nothing after the key, the value is empty and ignored.
                 line = readLine.Split(" ")
+                If line.Length < 2 Then ReDim Preserve line(1)
                 If line(0) = "serverIP:" Then
                     If line(1) = "" Then
                     Else : serverIP = line(1)

@@ -43,9 +43,9 @@ Public Class NetworkTests
                 Assert.EndsWith("User3 <<  hello", w.rtbHistory.Text)
                 w.btnHide.PerformClick()
                 Assert.False(w.Visible)
-                user3.Send("106:1000133:1000111:again")
+                user3.Send("106:1000133:1000111:again at 10:30")
                 Assert.True(Session.Pump(Function() w.Visible))
-                Assert.EndsWith("User3 <<  hello" & vbCrLf & "User3 <<  again", w.rtbHistory.Text)
+                Assert.EndsWith("User3 <<  hello" & vbCrLf & "User3 <<  again at 10:30", w.rtbHistory.Text)
                 Assert.Equal(1, data.msg_s_count)
             End Using
         End Using

@@ -4,7 +4,7 @@ Public Class OfflineTests
     <Fact>
     Public Sub StartUpReadsEachKeySkipsHashLinesAndKeepsEmptyValues()
         Using s As New Session
-            File.WriteAllLines("init.ini", {"serverIP: 10.1.2.3", "serverPort: 4321", "userName: alice",
+            File.WriteAllLines("init.ini", {"serverIP: 10.1.2.3", "serverIP:", "serverPort: 4321", "userName: alice",
                                             "UserPass:  ", "nickName: Al", "nickName: Hidden #"})
             Dim server As String = Nothing, port As Integer, user As String = Nothing
             Dim pass = "old", nick As String = Nothing
