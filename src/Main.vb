@@ -37,9 +37,7 @@ Public Class Main
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim server As String = ""
         Dim port As Integer
-        Dim sMSG As String
         Me.MinimumSize = New System.Drawing.Size(150, 300) 'set forms minimum size
-        sMSG = "" 'initializes the sMSG sting variable
         Call load_ini.startUp(server, port, data.c_userName, data.c_password, data.c_nickName) 'get Neme, Nick & Pass Word
         ' CreateWSC's result replaces data.objptr. It must come before GetSocket, SetSocket and
         ' the receiver thread, which all use data.objptr.
@@ -100,13 +98,12 @@ Public Class Main
     End Sub
 
     Public Sub processer(ByVal sMSG As String)
-        Dim temp As String = sMSG
         Dim c_mode As Integer = 0 'determins message type
         If sMSG Is Nothing Then Exit Sub
         ' Incoming messages are colon-separated with the mode first; "4:1000111" gives mode 4 and
         ' sets the UIC to "1000111". At most four fields are split off, so a 106 message's text
         ' keeps the ':' it contains.
-        Dim prsr1() As String = sMSG.Split(New Char() {CType(":", Char)}, 4) 'parse the incomming message
+        Dim prsr1() As String = sMSG.Split(New Char() {":"c}, 4) 'parse the incomming message
         ' A message whose first field is not an integer is ignored.
         If Not Integer.TryParse(prsr1(0), c_mode) Then Exit Sub 'sets c_mode
         Select Case c_mode
@@ -217,12 +214,11 @@ Public Class Main
 #Region "manual control"
 
     Private Sub lvContacts_doubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvContacts.DoubleClick
-        Dim observation As Boolean = True
         Dim selectItem As String = lvContacts.SelectedItems(0).Text
         Dim selectIndex As Integer = lvContacts.SelectedItems(0).Index
         ' Item text such as "(o) User1" splits on the space, so blah(1) is "User1", the name
         ' passed to the new window.
-        Dim blah() As String = selectItem.Split(CType(" ", Char))
+        Dim blah() As String = selectItem.Split(" "c)
         Dim flag As Boolean = False
         Dim counter As Integer = 0
         Dim counter2 As Integer = 0
@@ -234,7 +230,7 @@ Public Class Main
         Next
         ' An existing window is reused only while it is not disposed; closing one only hides it.
         ' A contact with no window gets a new entry at msg_s_count, and the count is advanced.
-        If flag = observation Then
+        If flag = True Then
             If data.msg_s(counter2).msg_wnd.IsDisposed = False Then
                 data.msg_s(counter2).msg_wnd.Show()
                 data.msg_s(counter2).msg_wnd.Focus()
