@@ -216,9 +216,9 @@ Public Class Main
     Private Sub lvContacts_doubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvContacts.DoubleClick
         Dim selectItem As String = lvContacts.SelectedItems(0).Text
         Dim selectIndex As Integer = lvContacts.SelectedItems(0).Index
-        ' Item text such as "(o) User1" splits on the space, so blah(1) is "User1", the name
+        ' Item text such as "(o) User1" splits on the space, so nick_A(1) is "User1", the name
         ' passed to the new window.
-        Dim blah() As String = selectItem.Split(" "c)
+        Dim nick_A() As String = selectItem.Split(" "c)
         Dim flag As Boolean = False
         Dim counter As Integer = 0
         Dim counter2 As Integer = 0
@@ -236,7 +236,7 @@ Public Class Main
                 data.msg_s(counter2).msg_wnd.Focus()
             End If
         Else
-            data.msg_s(data.msg_s_count).launchMSG(blah(1), fake_BList(selectIndex))
+            data.msg_s(data.msg_s_count).launchMSG(nick_A(1), fake_BList(selectIndex))
             data.msg_s(data.msg_s_count).msg_wnd.Show()
             data.msg_s(data.msg_s_count).UIC = fake_BList(selectIndex)
             data.msg_s_count += 1
