@@ -1,4 +1,4 @@
-Imports System.Runtime.InteropServices 'Namespace for DlLImport
+Imports System.Runtime.InteropServices 'Namespace for DllImport
 
 Public Class msg_wnd
     Dim g_nick As String
